@@ -1,0 +1,241 @@
+Imports System.Drawing.Imaging
+Imports System.ComponentModel
+Imports System.Drawing
+Imports System.Environment
+Imports System.Net
+
+
+Partial Public Class Dialog
+
+    Public Event CancelButton_clicked() 'this will be raised whenever the Cancel button is clicked.
+    Public Event OptionalButton1_clicked() 'this will be raised whenever the first optional button is clicked.
+    Public Event OptionalButton2_clicked() 'this will be raised whenever the second optional button is clicked.
+    Public Event FileDownloadDone()
+
+    ''' <summary>
+    ''' Minimum length required in TextBox2 before OK may set the close flag. The constructor's
+    ''' default of Nothing becomes 0 for a Short, which means no minimum.
+    ''' </summary>
+    Private m_ix As Short
+    Private m_Form2Close As Boolean
+
+    Public Property PictureBox As System.Windows.Forms.PictureBox
+        Get
+            Return _PictureBox
+        End Get
+        Set(ByVal value As System.Windows.Forms.PictureBox)
+            _PictureBox = value
+        End Set
+    End Property
+
+    Public Property Label1 As System.Windows.Forms.Label
+        Get
+            Return _Label1
+        End Get
+        Set(ByVal value As System.Windows.Forms.Label)
+            _Label1 = value
+        End Set
+    End Property
+
+    Public Property Label2 As System.Windows.Forms.Label
+        Get
+            Return _Label2
+        End Get
+        Set(ByVal value As System.Windows.Forms.Label)
+            _Label2 = value
+        End Set
+    End Property
+
+    Public Property Label3 As System.Windows.Forms.Label
+        Get
+            Return _Label3
+        End Get
+        Set(ByVal value As System.Windows.Forms.Label)
+            _Label3 = value
+        End Set
+    End Property
+
+    Public Property Cancel_Button As System.Windows.Forms.Button
+        Get
+            Return _Cancel_Button
+        End Get
+        Set(ByVal value As System.Windows.Forms.Button)
+            ' The backing fields are WithEvents, so assigning a new control here moves the Handles
+            ' hookups (such as Cancel_Button_Click) to the new control.
+            _Cancel_Button = value
+        End Set
+    End Property
+
+    Public Property OK_Button As System.Windows.Forms.Button
+        Get
+            Return _OK_Button
+        End Get
+        Set(ByVal value As System.Windows.Forms.Button)
+            _OK_Button = value
+        End Set
+    End Property
+
+    Public Property OptionalButton1 As System.Windows.Forms.Button
+        Get
+            Return _OptionalButton1
+        End Get
+        Set(ByVal value As System.Windows.Forms.Button)
+            _OptionalButton1 = value
+        End Set
+    End Property
+
+    Public Property OptionalButton2 As System.Windows.Forms.Button
+        Get
+            Return _OptionalButton2
+        End Get
+        Set(ByVal value As System.Windows.Forms.Button)
+            _OptionalButton2 = value
+        End Set
+    End Property
+
+    Public Property TextBox1 As System.Windows.Forms.TextBox
+        Get
+            Return _TextBox1
+        End Get
+        Set(ByVal value As System.Windows.Forms.TextBox)
+            _TextBox1 = value
+        End Set
+    End Property
+
+    Public Property TextBox2 As System.Windows.Forms.TextBox
+        Get
+            Return _TextBox2
+        End Get
+        Set(ByVal value As System.Windows.Forms.TextBox)
+            _TextBox2 = value
+        End Set
+    End Property
+
+    Public Property TextBox3 As System.Windows.Forms.TextBox
+        Get
+            Return _TextBox3
+        End Get
+        Set(ByVal value As System.Windows.Forms.TextBox)
+            _TextBox3 = value
+        End Set
+    End Property
+
+    Public Property ProgressBar As System.Windows.Forms.ProgressBar
+        Get
+            Return _ProgressBar
+        End Get
+        Set(ByVal value As System.Windows.Forms.ProgressBar)
+            _ProgressBar = value
+        End Set
+    End Property
+
+
+    ''' <summary>
+    ''' Shows a Dialog with an OK and Cancel Button (and optionally more) for user input and button interactions
+    ''' </summary>
+    ''' <param name="ExpectedInputLength">Optional. Pass a value &gt; 0 to require this minimum length in TextBox 2 before the dialog may close.</param>
+    Sub New(Optional ByVal ExpectedInputLength As Short = Nothing, Optional ByVal CompareTB2wTB3 As Boolean = False)
+
+        ' This call is required by the Windows Form Designer.
+        InitializeComponent()
+
+        ' Add any initialization after the InitializeComponent() call.
+        m_ix = ExpectedInputLength
+    End Sub
+
+    Private Sub Form2_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+        ' Focus is set on Shown rather than Load, because a control cannot take focus until the
+        ' form is visible.
+        Me.TextBox1.Focus()
+    End Sub
+
+    Private Sub ProgressBar_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _ProgressBar.DoubleClick
+        ' Double-clicking the progress bar acts like Cancel. It sets the close flag and raises
+        ' CancelButton_clicked without going through the button's own Click.
+        Me.Cancel_Button_Click(Me, Nothing)
+    End Sub
+
+    ''' <summary>
+    ''' OK sets the close flag only if at least one box has text and TextBox2 meets the minimum.
+    ''' With m_ix = 8 and TextBox2 = "abc" (3 chars), the flag stays False. With m_ix = 0, any
+    ''' non-empty TextBox1 alone is enough.
+    ''' </summary>
+    Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _OK_Button.Click
+        'If the text boxes are empty or TextBox2 is shorter than the expected input length, close is constrained
+        m_Form2Close = False
+
+        'a) If Both TextBoxes are empty - close is constrained.
+        If String.Equals(_TextBox1.Text, "") And String.Equals(_TextBox2.Text, "") Then
+            m_Form2Close = False
+        Else
+            'a) If Text2 smaller than m_ix - close is canceled
+            'not doing TextBox1 as it is only used for the OldPassword.
+            If _TextBox2.Text.Length < m_ix Then
+            Else
+                m_Form2Close = True
+
+            End If
+        End If
+    End Sub
+
+    Private Sub Cancel_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _Cancel_Button.Click
+        'closes without check
+        m_Form2Close = True
+
+        RaiseEvent CancelButton_clicked()
+    End Sub
+
+    Private Sub OptionalButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _OptionalButton1.Click
+
+        RaiseEvent OptionalButton1_clicked() 'raise the OptionalButton1_clicked event which may be caught anywhere
+
+    End Sub
+
+    Private Sub OptionalButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _OptionalButton2.Click
+
+        RaiseEvent OptionalButton2_clicked() 'raise the OptionalButton2_clicked event which may be caught anywhere
+
+    End Sub
+    'Download functions of this Class.
+    Sub DownloadFileStart(ByVal FileUrl As String, ByVal FileName As String, Optional ByVal OverWrite As Boolean = True)
+        'Instantiate Library Client
+        Dim libraryClient As New WebClient
+        ' Both handlers are attached before DownloadFileAsync starts, so no progress or completion
+        ' event is missed.
+        AddHandler libraryClient.DownloadProgressChanged, AddressOf m_WCLibraryClient_DownloadProgressChanged
+        AddHandler libraryClient.DownloadFileCompleted, AddressOf m_WCLibraryClient_DownloadFileCompleted
+        'download path = My Documents
+        Dim downloadPath As String = String.Concat(GetFolderPath(SpecialFolder.MyDocuments))
+
+        ' New Uri throws UriFormatException for a malformed or relative URL, before any download
+        ' starts. The file is written directly into the Documents folder under FileName.
+        libraryClient.DownloadFileAsync(New Uri(FileUrl), downloadPath & IO.Path.DirectorySeparatorChar & FileName)
+        Me.Cancel_Button.Text = "Cancel"
+        Me.Label2.Visible = True
+        Me.ProgressBar.Visible = True
+    End Sub
+
+    Private Sub m_WCLibraryClient_DownloadProgressChanged(ByVal sender As Object, ByVal e As System.Net.DownloadProgressChangedEventArgs)
+
+        'receive size of downloaded file while it is incomplete
+        Me.Invoke(Sub()
+                      ' ProgressPercentage runs from 0 to 100, which matches the bar's default
+                      ' range. If Maximum is set lower, this assignment throws.
+                      Me.ProgressBar.Value = e.ProgressPercentage
+                      ' This shows the percentage with a percent sign, so 42 becomes "42%".
+                      Me.Label2.Text = e.ProgressPercentage & Chr(37)
+                  End Sub)
+    End Sub
+
+    Private Sub m_WCLibraryClient_DownloadFileCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs)
+
+        'downloading complete - notify user
+        Me.Invoke(Sub()
+                      ' This runs whether the download succeeded, failed or was cancelled. e.Error
+                      ' and e.Cancelled tell these cases apart.
+                      m_Form2Close = True
+                      Me.Cancel_Button.Text = "Close"
+                      RaiseEvent FileDownloadDone()
+                  End Sub)
+    End Sub
+End Class
