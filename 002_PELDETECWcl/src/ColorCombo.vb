@@ -54,6 +54,18 @@ Partial Public Class ColorCombo
         Next
     End Sub
 
+    ''' <summary>
+    ''' One ColorItem for each named colour of System.Drawing's known colours, system colours left out.
+    ''' </summary>
+    Private Function GetColors() As System.Collections.ArrayList
+        Dim colorList As New System.Collections.ArrayList
+        For Each known As KnownColor In [Enum].GetValues(GetType(KnownColor))
+            Dim c As Color = Color.FromKnownColor(known)
+            If Not c.IsSystemColor Then colorList.Add(New ColorItem(c))
+        Next
+        Return colorList
+    End Function
+
 
     Protected Overrides Sub OnDrawItem(ByVal e As DrawItemEventArgs)
         ' Called each time an item needs to be drawn.

@@ -156,7 +156,8 @@ Partial Public Class Dialog
     End Sub
 
     ''' <summary>
-    ''' OK sets the close flag only if at least one box has text and TextBox2 meets the minimum.
+    ''' OK sets the close flag, and closes the dialog, only if at least one box has text and
+    ''' TextBox2 meets the minimum.
     ''' With m_ix = 8 and TextBox2 = "abc" (3 chars), the flag stays False. With m_ix = 0, any
     ''' non-empty TextBox1 alone is enough.
     ''' </summary>
@@ -175,6 +176,12 @@ Partial Public Class Dialog
                 m_Form2Close = True
 
             End If
+        End If
+
+        ' The dialog closes with OK only when the checks above set the close flag.
+        If m_Form2Close Then
+            Me.DialogResult = System.Windows.Forms.DialogResult.OK
+            Me.Close()
         End If
     End Sub
 

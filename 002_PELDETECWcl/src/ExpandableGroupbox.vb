@@ -113,11 +113,11 @@ Public Class ExpandableGroupbox
         If Me.mExpanded Then
             Me.Size = Me.mExpandedSize
             Me.pnlHeader.BackColor = Me.mCaptionColor
-            Me.ExpandButton.Image = My.Resources.Image47
+            Me.ExpandButton.Image = Global.App.Resources.ImageResources.up_arrow32
         Else
             Me.Height = Me.pnlHeader.Bottom
             Me.pnlHeader.BackColor = Me.mBorderColor
-            Me.ExpandButton.Image = My.Resources.Image20
+            Me.ExpandButton.Image = Global.App.Resources.ImageResources.down_arrow32
         End If
         Me.OnExpand()
     End Sub

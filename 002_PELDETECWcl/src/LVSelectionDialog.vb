@@ -6,8 +6,8 @@ Public Class LVSelectionDialog
 
 
     ''' <summary>
-    ''' Filled from SelectionListView only when the preset combo box is entered. Saving a preset
-    ''' writes this list as it stands at that moment.
+    ''' Filled from SelectionListView on OK, on Save Preset and when the preset combo box is
+    ''' entered.
     ''' </summary>
     Public SelectedList As New List(Of String)
 
@@ -133,6 +133,8 @@ Public Class LVSelectionDialog
 
 
     Private Sub OK_Button_Click(sender As System.Object, e As System.EventArgs) Handles OK_Button.Click
+
+        PresetToolStripComboBox_Enter(sender, e)
 
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()
@@ -343,14 +345,15 @@ Public Class LVSelectionDialog
             Else
 
                 'SAVE PRESET
-                Dim _Serializer As Xml.Serialization.XmlSerializer
+                PresetToolStripComboBox_Enter(sender, e)
+                Dim _Serializer As System.Xml.Serialization.XmlSerializer
                 Dim _textwriter As System.IO.TextWriter
 
 
                 ' The file is an XmlSerializer dump of List(Of String), the same type PreSetLoad
                 ' reads back. Changing the type on either side makes existing presets fail to
                 ' load.
-                _Serializer = New Xml.Serialization.XmlSerializer(SelectedList.GetType)
+                _Serializer = New System.Xml.Serialization.XmlSerializer(SelectedList.GetType)
                 _textwriter = New System.IO.StreamWriter(UserDataFilePath & "\Preset\FilterDialogPresets\" & presetitle & ExportPresetFileExt, False)
                 _Serializer.Serialize(_textwriter, SelectedList)
                 _textwriter.Close()
@@ -494,6 +497,12 @@ Public Class LVSelectionDialog
 
         ' EDIT PRESET NAME
         commonTools.EditComboItem(PresetToolStripComboBox, 178, True)
+
+        ' The preset file follows the new name.
+        If PresetToolStripComboBox.Text <> _preset_Text Then
+            IO.File.Move(UserDataFilePath & "\Preset\FilterDialogPresets\" & _preset_Text & ExportPresetFileExt, _
+                         UserDataFilePath & "\Preset\FilterDialogPresets\" & PresetToolStripComboBox.Text & ExportPresetFileExt)
+        End If
 
 
     End Sub

@@ -62,6 +62,9 @@ Public Class MonitorChartCartesian
         InitializeComponent()
         ' Ajoutez une initialisation quelconque après l'appel InitializeComponent().
         BackColor = Color.Transparent
+        ' The title and value labels take drops, which DragDropDone hands on.
+        TitleLabel.AllowDrop = True
+        ValueLabel.AllowDrop = True
     End Sub
 
     Private Sub ListViewMonitor_DragDrop(sender As Object, e As System.Windows.Forms.DragEventArgs) Handles Me.DragDrop 'Qd la source est lâchée sur la cible
@@ -72,7 +75,8 @@ Public Class MonitorChartCartesian
         ' passed on as the label argument.
         RaiseEvent DragDropDone(Me, e.Data, sender)
     End Sub
-    Private Sub UserControl_DragEnter(sender As Object, e As System.Windows.Forms.DragEventArgs) Handles Me.DragEnter 'Qd la source glisse sur la cible
+    Private Sub UserControl_DragEnter(sender As Object, e As System.Windows.Forms.DragEventArgs) Handles Me.DragEnter, TitleLabel.DragEnter, ValueLabel.DragEnter 'Qd la source glisse sur la cible
+        e.Effect = DragDropEffects.Copy
 
     End Sub
     Private Sub TitleLabel_MouseDown(sender As Object, e As MouseEventArgs) Handles TitleLabel.MouseDown
@@ -96,7 +100,7 @@ Public Class MonitorChartCartesian
         e.Graphics.DrawRectangle(borderP, ClientRectangle.X, ClientRectangle.Y, ClientRectangle.Width - 1, ClientRectangle.Height - 1)
     End Sub
 
-    Private Sub UserControl_MouseEnter(sender As Object, e As MouseEventArgs) Handles MoreButton.MouseEnter, TitleLabel.MouseEnter, Me.MouseEnter
+    Private Sub UserControl_MouseEnter(sender As Object, e As EventArgs) Handles MoreButton.MouseEnter, TitleLabel.MouseEnter, Me.MouseEnter
         If e Is Nothing Then
             BackColor = Color.Transparent
         Else
@@ -105,7 +109,7 @@ Public Class MonitorChartCartesian
         End If
 
     End Sub
-    Private Sub UserControl_MouseLeave(sender As Object, e As MouseEventArgs) Handles MoreButton.MouseLeave, TitleLabel.MouseLeave, Me.MouseLeave
+    Private Sub UserControl_MouseLeave(sender As Object, e As EventArgs) Handles MoreButton.MouseLeave, TitleLabel.MouseLeave, Me.MouseLeave
         ' Moving from one child to another, such as from the title to the button, also raises
         ' MouseLeave. The highlight only clears once the cursor is outside the tile.
         If Me.ClientRectangle.Contains(Me.PointToClient(Cursor.Position)) Then
@@ -114,7 +118,7 @@ Public Class MonitorChartCartesian
         End If
     End Sub
 
-    Private Sub UserControl_MouseClick(sender As Object, e As MouseEventArgs) Handles MoreButton.Click, TitleLabel.MouseClick, MyBase.MouseClick
+    Private Sub UserControl_MouseClick(sender As Object, e As EventArgs) Handles MoreButton.Click, TitleLabel.MouseClick, MyBase.MouseClick
 
     End Sub
 

@@ -4,7 +4,7 @@ Imports System.Drawing.Drawing2D
 Public Class MonitorChartSolidGauge
     Public Event DragDropDone(Sender As Object, e As IDataObject, label As Windows.Forms.Label)
     ''' <summary>
-    ''' Label format choice held by LabelFormatter.
+    ''' Label format choice held by LabelFormatter and applied to the gauge's label.
     ''' </summary>
     Public Enum TextFormat
         Number
@@ -55,7 +55,7 @@ Public Class MonitorChartSolidGauge
     End Property
     Public Property Min As Double
         Get
-            Return 0
+            Return SolidGauge.From
         End Get
         Set(value As Double)
             ' The bounds and the value are written straight to the gauge; From and To set its
@@ -65,7 +65,7 @@ Public Class MonitorChartSolidGauge
     End Property
     Public Property Max As Double
         Get
-            Return 0
+            Return SolidGauge.To
         End Get
         Set(value As Double)
             SolidGauge.To = value
@@ -74,7 +74,7 @@ Public Class MonitorChartSolidGauge
 
     Public Property Value As Double
         Get
-            Return 0
+            Return SolidGauge.Value
         End Get
         Set(value As Double)
             SolidGauge.Value = value
@@ -118,6 +118,12 @@ Public Class MonitorChartSolidGauge
         End Get
         Set(value As TextFormat)
             FormatString = value
+            ' Pourcent shows the value as its share of the From..To range.
+            If FormatString = TextFormat.Pourcent Then
+                SolidGauge.LabelFormatter = Function(v As Double) ((v - SolidGauge.From) / (SolidGauge.To - SolidGauge.From)).ToString("P0")
+            Else
+                SolidGauge.LabelFormatter = Function(v As Double) v.ToString()
+            End If
         End Set
     End Property
     Private Sub UserControl_MouseDown(sender As Object, e As EventArgs) Handles MoreButton.Click
@@ -129,6 +135,8 @@ Public Class MonitorChartSolidGauge
         InitializeComponent()
         ' Ajoutez une initialisation quelconque après l'appel InitializeComponent().
         BackColor = Color.Transparent
+        ' The title label take drops, which DragDropDone hands on.
+        TitleLabel.AllowDrop = True
         ' This is the same faint grey as the hover colour (alpha 25 of 255), given as a WPF brush.
         ' A later ToColor replaces it.
         SolidGauge.Background = New Windows.Media.SolidColorBrush(Windows.Media.Color.FromArgb(25, 161, 161, 161))
@@ -144,7 +152,8 @@ Public Class MonitorChartSolidGauge
         ' passed as the label argument.
         RaiseEvent DragDropDone(Me, e.Data, sender)
     End Sub
-    Private Sub UserControl_DragEnter(sender As Object, e As System.Windows.Forms.DragEventArgs) Handles Me.DragEnter 'Qd la source glisse sur la cible
+    Private Sub UserControl_DragEnter(sender As Object, e As System.Windows.Forms.DragEventArgs) Handles Me.DragEnter, TitleLabel.DragEnter 'Qd la source glisse sur la cible
+        e.Effect = DragDropEffects.Copy
 
     End Sub
     Private Sub TitleLabel_MouseDown(sender As Object, e As MouseEventArgs) Handles TitleLabel.MouseDown
@@ -170,7 +179,7 @@ Public Class MonitorChartSolidGauge
 
     End Sub
 
-    Private Sub UserControl_MouseEnter(sender As Object, e As MouseEventArgs) Handles MoreButton.MouseEnter, TitleLabel.MouseEnter, Me.MouseEnter
+    Private Sub UserControl_MouseEnter(sender As Object, e As EventArgs) Handles MoreButton.MouseEnter, TitleLabel.MouseEnter, Me.MouseEnter
         If e Is Nothing Then
             BackColor = Color.Transparent
         Else
@@ -178,7 +187,7 @@ Public Class MonitorChartSolidGauge
         End If
 
     End Sub
-    Private Sub UserControl_MouseLeave(sender As Object, e As MouseEventArgs) Handles MoreButton.MouseLeave, TitleLabel.MouseLeave, Me.MouseLeave
+    Private Sub UserControl_MouseLeave(sender As Object, e As EventArgs) Handles MoreButton.MouseLeave, TitleLabel.MouseLeave, Me.MouseLeave
         ' Moving between the title and the button raises MouseLeave too, so the highlight clears
         ' only when the cursor leaves the tile.
         If Me.ClientRectangle.Contains(Me.PointToClient(Cursor.Position)) Then
@@ -187,7 +196,7 @@ Public Class MonitorChartSolidGauge
         End If
     End Sub
 
-    Private Sub UserControl_MouseClick(sender As Object, e As MouseEventArgs) Handles MoreButton.Click, TitleLabel.MouseClick, MyBase.MouseClick
+    Private Sub UserControl_MouseClick(sender As Object, e As EventArgs) Handles MoreButton.Click, TitleLabel.MouseClick, MyBase.MouseClick
 
     End Sub
 

@@ -9,6 +9,10 @@ Public Class PropertyDialog
         ' Add any initialization after the InitializeComponent() call.
 
         SettingsPropertyGrid.SelectedObject = SettingClass
+        ' Under Mono the grid's inner view keeps a size scaled twice, which hides its drop-down and
+        ' browse buttons; sizing the grid again fits the view to it.
+        SettingsPropertyGrid.Width += 1
+        SettingsPropertyGrid.Width -= 1
 
 
     End Sub

@@ -52,6 +52,9 @@ Public Class TVSelectionDialog
         ' This keeps the caller's list reference, not a copy, so changes through SelectedNodeList
         ' are visible to the caller.
         SelectedNodeList = SelectedItemList
+        For Each node As TreeNode In Search.AllNodes(FilterSourceTreeView.Nodes)
+            If SelectedItemList.Contains(node.Text) Then FilterSourceTreeView.CheckNode(node, True)
+        Next
     End Sub
 
     Private Sub SelectAllButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SelectAllButton.Click
@@ -103,6 +106,13 @@ Public Class TVSelectionDialog
         End If
     End Sub
 
+    ''' <summary>
+    ''' Sets the node and all its descendants to Checked, and updates its parents.
+    ''' </summary>
+    Public Sub UpdateTn(ByVal Tn As TreeNode, ByVal Checked As Boolean)
+        FilterSourceTreeView.CheckNode(Tn, Checked)
+    End Sub
+
     Public Sub EnablePreset(ByVal PreSetPath_ As String, ByVal PreSetExtension_ As String)
         Dim PathValid As Boolean = False
         Dim ExtensionValid As Boolean = False
@@ -133,8 +143,21 @@ Public Class TVSelectionDialog
 
     End Sub
 
+    ''' <summary>
+    ''' Saves the checked nodes' texts under the name typed in the preset box and lists the name.
+    ''' An empty name saves nothing.
+    ''' </summary>
     Public Sub SaveSelectionToPreset()
+        Dim PresetName As String = GetPreset()
+        If PresetName.Length = 0 Then Exit Sub
+        XML.WriteXML(PresetFile(PresetName), CheckedNodeTexts())
+        If Not PresetToolStripComboBox.Items.Contains(PresetName) Then PresetToolStripComboBox.Items.Add(PresetName)
     End Sub
+
+    ' A preset file is named <name>_<extension> in the preset folder, as FillPreset expects. '
+    Private Function PresetFile(ByVal PresetName As String) As String
+        Return Path.Combine(_PresetPath, PresetName & "_" & _PresetExtension)
+    End Function
 
 
     ' It looks for the presets in the preset folder and lists their names '
@@ -176,6 +199,28 @@ Public Class TVSelectionDialog
     End Function
 
     Public Sub UpdateSelectedNodeList()
+        ' The dialog made with SelectAll has no list of its own yet.
+        If SelectedNodeList Is Nothing Then SelectedNodeList = New System.Collections.Generic.List(Of String)
+        SelectedNodeList.Clear()
+        SelectedNodeList.AddRange(CheckedNodeTexts())
+    End Sub
+
+    ' The text of every checked node, in the tree's order. '
+    Private Function CheckedNodeTexts() As System.Collections.Generic.List(Of String)
+        Return Search.AllNodes(FilterSourceTreeView.Nodes).Where(Function(n) n.Checked).Select(Function(n) n.Text).ToList()
+    End Function
+
+    Private Sub DeletePresetToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeletePresetToolStripButton.Click
+        If File.Exists(PresetFile(GetPreset())) Then commonTools.RecycleFileOrFolder(PresetFile(GetPreset()))
+        PresetToolStripComboBox.Items.Remove(GetPreset())
+        PresetToolStripComboBox.Text = ""
+    End Sub
+
+    Private Sub EditPresetNameToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EditPresetNameToolStripButton.Click
+        Dim OldPresetName As String = GetPreset()
+        If OldPresetName.Length = 0 Then Exit Sub
+        commonTools.EditComboItem(PresetToolStripComboBox, 178, True)
+        If GetPreset() <> OldPresetName Then File.Move(PresetFile(OldPresetName), PresetFile(GetPreset()))
     End Sub
 
 
@@ -183,8 +228,17 @@ Public Class TVSelectionDialog
 
 #Region " Treeview node and QuickSearch functionality"
 
-    Private Sub fromPresetToolStripComboBox_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub fromPresetToolStripComboBox_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles PresetToolStripComboBox.SelectedIndexChanged
+        Dim PresetList As System.Collections.Generic.List(Of String) = XML.ReadXML(PresetFile(GetPreset()), GetType(System.Collections.Generic.List(Of String)))
+        If PresetList IsNot Nothing Then Call TreeViewCheck_Update(PresetList)
+    End Sub
 
+    Private _SearchText As String = ""
+    Private _SearchIndex As UInteger
+
+    ' Search and Search Next keep the text and the position between calls. '
+    Private Sub SearchTV()
+        Search.TextSearch(FilterSourceTreeView, _SearchText, "Search node :", _SearchIndex)
     End Sub
 
 

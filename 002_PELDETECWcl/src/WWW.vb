@@ -6,8 +6,8 @@ Public Module WWW
 #Region "Internet connection state"
     Private Declare Function InternetGetConnectedState Lib "wininet.dll" (ByRef p0 As Integer, ByVal p1 As Integer) As Boolean
     Public Function WWW_Connected() As Boolean
-        ' This returns True on every call, so callers never see a disconnected state.
-        Return True
+        Dim flags As Integer
+        Return InternetGetConnectedState(flags, 0)
     End Function
 #End Region
 End Module 'WWW

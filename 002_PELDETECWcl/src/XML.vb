@@ -11,10 +11,16 @@ Public Module XML
     ''' <param name="XML_File">Path and file name to serialize to</param>
     ''' <param name="MyObject">Class/structure that contains the data to serialize</param>
     ''' <returns>0=Success, <>0 failed</returns>
-    ''' <remarks>errno stores error number</remarks>
     Public Function WriteXML(XML_File As String, MyObject As Object) As Integer
-        ' This returns 0 on every call, which the summary defines as success.
-        Return 0
+        Try
+            Using writer As New StreamWriter(XML_File, False)
+                Dim serializer As New XmlSerializer(MyObject.GetType)
+                serializer.Serialize(writer, MyObject)
+            End Using
+            Return 0
+        Catch
+            Return Err.Number
+        End Try
     End Function
 #End Region
 
@@ -22,19 +28,31 @@ Public Module XML
     ''' <summary>De-Serializes (reads) XML file</summary>
     ''' <param name="XML_File">Path and file name to de-serialize</param>
     ''' <param name="MyObject">Returned object</param>
-    ''' <returns>Sucess=Object is filled, Error, errno is populated</returns>
+    ''' <returns>0=Success, Object is filled, <>0 failed</returns>
     Public Function ReadXML(XML_File As String, ByRef MyObject As Object) As Integer
-        ' This returns 0 and never assigns MyObject, so the caller's object is left as passed in.
-        Return 0
+        Try
+            Using reader As New StreamReader(XML_File)
+                Dim serializer As New XmlSerializer(MyObject.GetType)
+                MyObject = serializer.Deserialize(reader)
+            End Using
+            Return 0
+        Catch
+            Return Err.Number
+        End Try
     End Function
     ''' <summary>De-Serializes (reads) XML file</summary>
     ''' <param name="XML_File">Path and file name to de-serialize</param>
     ''' <param name="ObjectType">Type of object to return</param>
-    ''' <returns>Object type passed in is filled, Error, errno is populated</returns>
+    ''' <returns>The object read, Nothing on failure</returns>
     Public Function ReadXML(XML_File As String, ObjectType As Type) As Object
-        ' This returns Nothing for every file and type, so callers must test for Nothing before
-        ' casting.
-        Return Nothing
+        ' A missing file, or one that cannot be read as ObjectType, returns Nothing.
+        Try
+            Using reader As New StreamReader(XML_File)
+                Return New XmlSerializer(ObjectType).Deserialize(reader)
+            End Using
+        Catch
+            Return Nothing
+        End Try
     End Function
 #End Region
 End Module 'XML

@@ -8,6 +8,8 @@ Public Class LVSettings
     Public MainSettings As MainSettings
 
     Public Function SaveToXML(ByVal FileName As String) As OA.Cs.Enums.Fn_Status
+        If PELDETEC.Wcl.XML.WriteXML(FileName, Me) = 0 Then Return OA.Cs.Enums.Fn_Status.Success
+        Return OA.Cs.Enums.Fn_Status.Failure
     End Function
 
 End Class
@@ -34,7 +36,7 @@ Namespace FrequencyConverters
 Friend Class CheckFrequencyConverter
     Inherits StringConverter
 
-    Private selectableOptions As New ArrayList
+    Private selectableOptions As New ArrayList From {"Daily", "Weekly", "Monthly", "Never"}
     Public Overrides Function GetStandardValues(ByVal e As ITypeDescriptorContext) As StandardValuesCollection
         Return New StandardValuesCollection(selectableOptions)
     End Function

@@ -35,20 +35,22 @@ Public Class AdvPanel
     <Category("AdvancedPanel"), Description("Style of the shadow."), Browsable(True)>
     Public Property ShadowStyle As ShadowMode
         Get
-
+            Return mShadowStyle
         End Get
         Set(value As ShadowMode)
-
+            mShadowStyle = value
+            Invalidate()
         End Set
     End Property
 
     <Category("AdvancedPanel"), Description("The width of an edge."), Browsable(True)>
     Public Property EdgeWidth As Integer
         Get
-
+            Return mEdgeWidth
         End Get
         Set(value As Integer)
-
+            mEdgeWidth = value
+            Invalidate()
         End Set
     End Property
 
@@ -69,30 +71,33 @@ Public Class AdvPanel
     <Category("AdvancedPanel"), Description("The style of the bevel."), Browsable(True)>
     Public Property Style As BevelStyle
         Get
-
+            Return mStyle
         End Get
         Set(value As BevelStyle)
-
+            mStyle = value
+            Invalidate()
         End Set
     End Property
 
     <Category("AdvancedPanel"), Description("The begin gradient color."), Browsable(True)>
     Public Property StartColor As Color
         Get
-
+            Return mStartColor
         End Get
         Set(value As Color)
-
+            mStartColor = value
+            Invalidate()
         End Set
     End Property
 
     <Category("AdvancedPanel"), Description("The end gradient color."), Browsable(True)>
     Public Property EndColor As Color
         Get
-
+            Return mEndColor
         End Get
         Set(value As Color)
-
+            mEndColor = value
+            Invalidate()
         End Set
     End Property
 
@@ -100,10 +105,11 @@ Public Class AdvPanel
     <Category("AdvancedPanel"), Description("The shadow shift."), Browsable(True)>
     Public Property ShadowShift As Integer
         Get
-
+            Return mShadowShift
         End Get
         Set(value As Integer)
-
+            mShadowShift = value
+            Invalidate()
         End Set
     End Property
 
@@ -111,46 +117,51 @@ Public Class AdvPanel
     <Category("AdvancedPanel"), Description("The shadow color."), Browsable(True)>
     Public Property ShadowColor As Color
         Get
-
+            Return mShadowColor
         End Get
         Set(value As Color)
-
+            mShadowColor = value
+            Invalidate()
         End Set
     End Property
 
     <Category("AdvancedPanel"), Description("The flat border color."), Browsable(True)>
     Public Property FlatBorderColor As Color
         Get
-
+            Return mFlatBorderColor
         End Get
         Set(value As Color)
-
+            mFlatBorderColor = value
+            Invalidate()
         End Set
     End Property
 
     <Category("AdvancedPanel"), Description("The gradient type."), Browsable(True)>
     Public Property BackgroundGradientMode As PanelGradientMode
         Get
-
+            Return mGradientMode
         End Get
         Set(value As PanelGradientMode)
-
+            mGradientMode = value
+            Invalidate()
         End Set
     End Property
 
     <Category("AdvancedPanel"), Description("The corner round radius."), Browsable(True)>
     Public Property RectRadius As Integer
         Get
-
+            Return mRectRadius
         End Get
         Set(value As Integer)
-
+            mRectRadius = value
+            Invalidate()
         End Set
     End Property
 
     Public Sub New()
         MyBase.New()
         OnResize(Nothing)
+        AddHandler Me.Paint, AddressOf PanelOnPaint
 
 
 
@@ -164,7 +175,7 @@ Public Class AdvPanel
             ' background, so the background covers all of it except the offset strip. A shift of 3
             ' places it at (4,4).
             Dim panelShadow As Rectangle = New Rectangle(Me.ShadowShift + 1, Me.ShadowShift + 1, Me.Width - 1, Me.Height - 1)
-            Dim edgeRect As Rectangle = Nothing
+            Dim edgeRect As Rectangle = New Rectangle(0, 0, Me.Width - 1, Me.Height - 1)
             DrawPanelStyled(e.Graphics, panelShadow)
             DrawPanelStyled(e.Graphics, panelBg)
             DrawEdges(e.Graphics, edgeRect)
