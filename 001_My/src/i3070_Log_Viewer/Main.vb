@@ -13,7 +13,7 @@ Public Class Main
     Public ReadOnly SettingsFile As String = IO.Path.Combine(Application.UserAppDataPath, "LVSettings.xml")
     Public Settings As LVSettings
 
-    Friend WithEvents SettingsButton As New ToolStripButton("Settings", ResourceAssets.ProjectResources.settings)
+    Friend WithEvents SettingsButton As New ToolStripButton("Settings", ResourceAssets.ProjectResources.settings) With {.Name = "Settings"}
 
     Public Sub New()
         Text = Application.ProductName
