@@ -40,6 +40,11 @@ Friend Module Modal
         Return list
     End Function
 
+    ''' <summary>Calls a control's protected On... method, as the control's own input would.</summary>
+    Friend Sub Raise(Target As Control, OnMethod As String, Args As EventArgs)
+        Target.GetType().GetMethod(OnMethod, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Target, {Args})
+    End Sub
+
     Friend Function ScratchFolder() As String
         Dim folder As String = Path.Combine(Path.GetTempPath(), "wcltests", Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
