@@ -18,11 +18,20 @@ Friend Module Modal
         timer.Start()
     End Sub
 
-    ''' <summary>Types Text into the window's text box, if it has one, and presses its OK button.</summary>
-    Friend Sub Answer(Text As String)
+    ''' <summary>
+    ''' Types each text into the next window's text box, if it has one, and presses its OK button,
+    ''' one window after the other. The title of each window answered is added to Titles.
+    ''' </summary>
+    Friend Sub Answer(ParamArray Texts As String())
+        Answer(New List(Of String), Texts)
+    End Sub
+
+    Friend Sub Answer(Titles As List(Of String), ParamArray Texts As String())
         WhenShown(Sub(f)
+                      If Texts.Length > 1 Then Answer(Titles, Texts.Skip(1).ToArray())
+                      Titles.Add(f.Text)
                       Dim box As TextBox = AllControls(f).OfType(Of TextBox).FirstOrDefault()
-                      If box IsNot Nothing Then box.Text = Text
+                      If box IsNot Nothing Then box.Text = Texts(0)
                       Press(f, "OK")
                   End Sub)
     End Sub
