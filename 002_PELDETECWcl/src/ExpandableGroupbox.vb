@@ -16,6 +16,7 @@ Public Class ExpandableGroupbox
         End Get
         Set(ByVal Value As String)
             mCaption = Value
+            lblCaption.Text = Value
             Invalidate()
         End Set
     End Property

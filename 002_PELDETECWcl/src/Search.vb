@@ -25,6 +25,7 @@ Public Module Search
             If Contains(nodes(i).Text, SearchStr) Then
                 TV.SelectedNode = nodes(i)
                 nodes(i).EnsureVisible()
+                TV.Focus()
                 LastIndex = CUInt(i + 1)
                 Exit Sub
             End If
@@ -76,6 +77,7 @@ Public Module Search
             LV.SelectedItems.Clear()
             item.Selected = True
             item.EnsureVisible()
+            LV.Focus()
         End If
     End Sub
     ''' <summary>
