@@ -23,7 +23,7 @@ Public Class ControlTests
 
     <Fact>
     Public Sub ExpandableGroupbox_CollapsesToItsHeader_AndComesBack_RaisingExpand()
-        Dim box As New ExpandableGroupbox With {.Size = New Size(240, 120)}
+        Dim box As New ExpandableGroupbox With {.Size = New Size(240, 120), .Caption = "Options"}
         Dim raised As Integer = 0
         AddHandler box.Expand, Sub() raised += 1
         Dim button As Button = AllControls(box).OfType(Of Button).Single()
@@ -36,6 +36,7 @@ Public Class ControlTests
         Assert.Equal(2, raised)
 
         Dim caption As Label = AllControls(box).OfType(Of Label).Single()
+        Assert.Equal("Options", caption.Text)
         Raise(caption, "OnClick", EventArgs.Empty)
         Assert.Equal(16, box.Height)
         box.HeaderClickExpand = False
