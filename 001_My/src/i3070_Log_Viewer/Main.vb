@@ -20,7 +20,9 @@ Public Class Main
         Icon = ResourceAssets.ProjectResources.bar_chart3
         Size = New Size(640, 480)
         SettingsButton.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
-        Controls.Add(New ToolStrip(SettingsButton))
+        Dim strip As New ToolStrip
+        strip.Items.Add(SettingsButton)
+        Controls.Add(strip)
 
         Settings = XML.ReadXML(SettingsFile, GetType(LVSettings))
         If Settings Is Nothing Then
