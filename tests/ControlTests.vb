@@ -43,10 +43,15 @@ Public Class ControlTests
         Raise(caption, "OnClick", EventArgs.Empty)
         Assert.Equal(16, box.Height)
         Assert.Equal(3, raised)
+        Assert.True(ComponentModel.TypeDescriptor.GetProperties(box)("HeaderClickExpand").ShouldSerializeValue(box))
+
+        box.Expanded = True
+        Assert.Equal(New Size(240, 120), box.Size)
+        Assert.Equal(4, raised)
     End Sub
 
     <Fact>
-    Public Sub AdvPanel_PaintsItsGradientAndItsFlatBorder()
+    Public Sub AdvPanel_PaintsItsGradientItsFlatBorderAndItsShadow()
         Dim panel As New AdvPanel With {.Size = New Size(100, 60), .StartColor = Color.Red, .EndColor = Color.Blue,
                                         .BackgroundGradientMode = AdvPanel.PanelGradientMode.Horizontal,
                                         .Style = AdvPanel.BevelStyle.Flat, .EdgeWidth = 2, .FlatBorderColor = Color.Lime}
@@ -58,6 +63,12 @@ Public Class ControlTests
             Assert.True(right.B > 200 AndAlso right.R < 60, right.ToString())
             Assert.Equal(Color.Lime.ToArgb(), picture.GetPixel(0, 30).ToArgb())
             Assert.Equal(Color.Lime.ToArgb(), picture.GetPixel(50, 59).ToArgb())
+
+            panel.ShadowShift = 3
+            panel.ShadowColor = Color.Black
+            Raise(panel, "OnPaint", New PaintEventArgs(g, New Rectangle(0, 0, 100, 60)))
+            Assert.Equal(Color.Black.ToArgb(), picture.GetPixel(96, 30).ToArgb())
+            Assert.True(picture.GetPixel(88, 30).B > 200)
         End Using
     End Sub
 

@@ -73,6 +73,17 @@ Public Class DialogTests
         Assert.Equal("Close", dialog.Cancel_Button.Text)
         Assert.Equal(100, dialog.ProgressBar.Value)
         Assert.Equal("100%", dialog.Label2.Text)
+
+        ' With the server gone the next download fails: the dialog ends it, but reports no file.
+        done = False
+        dialog.DownloadFileStart("http://127.0.0.1:" & port & "/file.bin", name)
+        until = Now.AddSeconds(20)
+        While dialog.Cancel_Button.Text <> "Close" AndAlso Now < until
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        End While
+        Assert.Equal("Close", dialog.Cancel_Button.Text)
+        Assert.False(done)
         File.Delete(Path.Combine(documents, name))
         dialog.Close()
     End Sub

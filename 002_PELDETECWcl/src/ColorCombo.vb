@@ -98,6 +98,7 @@ Partial Public Class ColorCombo
             rc.Width = rc.Width - indent * 2
             rc.Height = rc.Height - 4
             e.Graphics.FillRectangle(brush, rc)
+            brush.Dispose()
 
             ' Draw selection rectangle if in edit mode
             e.DrawFocusRectangle()

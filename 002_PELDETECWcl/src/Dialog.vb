@@ -239,10 +239,12 @@ Partial Public Class Dialog
         'downloading complete - notify user
         Me.Invoke(Sub()
                       ' This runs whether the download succeeded, failed or was cancelled. e.Error
-                      ' and e.Cancelled tell these cases apart.
+                      ' and e.Cancelled tell these cases apart: FileDownloadDone is raised only
+                      ' for a file that arrived.
                       m_Form2Close = True
                       Me.Cancel_Button.Text = "Close"
-                      RaiseEvent FileDownloadDone()
+                      If e.Error Is Nothing AndAlso Not e.Cancelled Then RaiseEvent FileDownloadDone()
                   End Sub)
+        CType(sender, WebClient).Dispose()
     End Sub
 End Class

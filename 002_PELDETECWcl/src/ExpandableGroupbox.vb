@@ -36,7 +36,7 @@ Public Class ExpandableGroupbox
             Return mExpanded
         End Get
         Set(ByVal Value As Boolean)
-            mExpanded = Value
+            If mExpanded <> Value Then ExpandButton_Click(Me, EventArgs.Empty)
             Invalidate()
         End Set
     End Property
@@ -50,7 +50,7 @@ Public Class ExpandableGroupbox
             Invalidate()
         End Set
     End Property
-    <System.ComponentModel.DefaultValue(GetType(Size), "200, 100")> _
+    <System.ComponentModel.DefaultValue(GetType(Size), "192, 88")> _
     <System.ComponentModel.Browsable(False)> _
     Public Property ExpandedSize() As Size
         Get
@@ -72,7 +72,7 @@ Public Class ExpandableGroupbox
             End If
         End Set
     End Property
-    <System.ComponentModel.DefaultValue(False)> _
+    <System.ComponentModel.DefaultValue(True)> _
     Public Property HeaderClickExpand() As Boolean
         Get
             Return mHeaderClickExpands
@@ -94,7 +94,7 @@ Public Class ExpandableGroupbox
         mExpanded = True
         mCaptionColor = Color.FromArgb(51, 94, 168)
         mHeaderClickExpands = True
-        mExpandedSize = New Size(200, 100)
+        mExpandedSize = Me.Size
     End Sub
 
     ''' <summary>
@@ -146,14 +146,16 @@ ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
         ' A 3-pixel pen centred one pixel inside each edge covers pixels 0 to 2 along it. At a
         ' width of 192 the right line sits at x=190 and covers 189 to 191, so the border stays
         ' inside the client area.
-        e.Graphics.DrawLine(New Pen(Me.mBorderColor, 3), _
-        1, 1, Me.Width - 2, 1)
-        e.Graphics.DrawLine(New Pen(Me.mBorderColor, 3), _
-        1, 1, 1, Me.Height - 2)
-        e.Graphics.DrawLine(New Pen(Me.mBorderColor, 3), _
-        Me.Width - 2, 1, Me.Width - 2, Me.Height - 2)
-        e.Graphics.DrawLine(New Pen(Me.mBorderColor, 3), _
-        1, Me.Height - 2, Me.Width - 2, Me.Height - 2)
+        Using borderPen As New Pen(Me.mBorderColor, 3)
+            e.Graphics.DrawLine(borderPen, _
+            1, 1, Me.Width - 2, 1)
+            e.Graphics.DrawLine(borderPen, _
+            1, 1, 1, Me.Height - 2)
+            e.Graphics.DrawLine(borderPen, _
+            Me.Width - 2, 1, Me.Width - 2, Me.Height - 2)
+            e.Graphics.DrawLine(borderPen, _
+            1, Me.Height - 2, Me.Width - 2, Me.Height - 2)
+        End Using
     End Sub
 
 

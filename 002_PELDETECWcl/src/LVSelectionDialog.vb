@@ -98,9 +98,9 @@ Public Class LVSelectionDialog
                 Dim _LVI As New System.Windows.Forms.ListViewItem _
                     (New String() {_sell}, _
                         -1, _
-                        CType(SourceListView.Items(SourceListView.FindItemWithText(_sell).Index).ForeColor, System.Drawing.Color), Nothing, Nothing)
+                        CType(SourceListView.Items(_textlist.IndexOf(_sell)).ForeColor, System.Drawing.Color), Nothing, Nothing)
 
-                Dim _tooltext As String = SourceListView.Items(SourceListView.FindItemWithText(_sell).Index).ToolTipText
+                Dim _tooltext As String = SourceListView.Items(_textlist.IndexOf(_sell)).ToolTipText
 
                 _LVI.ToolTipText = _tooltext
 
@@ -437,13 +437,14 @@ Public Class LVSelectionDialog
 
         ' If reading or parsing fails, the error is shown, the combo text is cleared, and
         ' SelectionListView_Update is never reached, so the selection stays as it was.
+        Dim fs As System.IO.FileStream = Nothing
         Try
 
             ' Create an instance of the XmlSerializer specifying type and namespace.
             Dim serializer As New System.Xml.Serialization.XmlSerializer(GetType(List(Of String)))
 
             ' A FileStream is needed to read the XML document.
-            Dim fs As New System.IO.FileStream(FileWithPath, _
+            fs = New System.IO.FileStream(FileWithPath, _
             System.IO.FileMode.Open)
             Dim reader As System.Xml.XmlReader = _
             System.Xml.XmlReader.Create(fs)
@@ -456,6 +457,7 @@ Public Class LVSelectionDialog
             SelectionListView_Update(_selectedLIST)
 
         Catch
+            If fs IsNot Nothing Then fs.Close()
 
             MessageBox.Show("Unable to Load Preset '" & System.IO.Path.GetFileName(FileWithPath) & "' ." & vbCrLf & _
                             "The preset file might be corrupted" & vbCrLf & vbCrLf & _

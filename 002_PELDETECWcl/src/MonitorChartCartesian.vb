@@ -71,9 +71,9 @@ Public Class MonitorChartCartesian
 
     End Sub
     Private Sub UserControl_DragDrop(sender As Object, e As System.Windows.Forms.DragEventArgs) Handles ValueLabel.DragDrop, MoreButton.DragDrop, CartesianChart.DragDrop, TitleLabel.DragDrop
-        ' Drops land on the child controls, which cover the tile. The child that took the drop is
-        ' passed on as the label argument.
-        RaiseEvent DragDropDone(Me, e.Data, sender)
+        ' Drops land on the child controls, which cover the tile. The label that took the drop is
+        ' passed on as the label argument, Nothing for the button or the chart.
+        RaiseEvent DragDropDone(Me, e.Data, TryCast(sender, Windows.Forms.Label))
     End Sub
     Private Sub UserControl_DragEnter(sender As Object, e As System.Windows.Forms.DragEventArgs) Handles Me.DragEnter, TitleLabel.DragEnter, ValueLabel.DragEnter 'Qd la source glisse sur la cible
         e.Effect = DragDropEffects.Copy
@@ -98,6 +98,7 @@ Public Class MonitorChartCartesian
         ' Width and height minus one keep the one-pixel pen inside the client area, so a 396 by
         ' 396 tile is outlined from 0 to 395.
         e.Graphics.DrawRectangle(borderP, ClientRectangle.X, ClientRectangle.Y, ClientRectangle.Width - 1, ClientRectangle.Height - 1)
+        borderP.Dispose()
     End Sub
 
     Private Sub UserControl_MouseEnter(sender As Object, e As EventArgs) Handles MoreButton.MouseEnter, TitleLabel.MouseEnter, Me.MouseEnter

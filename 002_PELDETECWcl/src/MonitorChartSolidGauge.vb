@@ -148,9 +148,9 @@ Public Class MonitorChartSolidGauge
 
     End Sub
     Private Sub UserControl_DragDrop(sender As Object, e As System.Windows.Forms.DragEventArgs) Handles TitleLabel.DragDrop, MoreButton.DragDrop, SolidGauge.DragDrop
-        ' Only the title, the button and the gauge forward drops. The child that took the drop is
-        ' passed as the label argument.
-        RaiseEvent DragDropDone(Me, e.Data, sender)
+        ' Only the title, the button and the gauge forward drops. The label that took the drop is
+        ' passed as the label argument, Nothing for the button or the gauge.
+        RaiseEvent DragDropDone(Me, e.Data, TryCast(sender, Windows.Forms.Label))
     End Sub
     Private Sub UserControl_DragEnter(sender As Object, e As System.Windows.Forms.DragEventArgs) Handles Me.DragEnter, TitleLabel.DragEnter 'Qd la source glisse sur la cible
         e.Effect = DragDropEffects.Copy
@@ -176,6 +176,7 @@ Public Class MonitorChartSolidGauge
         ' Minus one keeps the one-pixel border inside the client area, from 0 to 395 on a
         ' 396-pixel tile.
         e.Graphics.DrawRectangle(borderP, ClientRectangle.X, ClientRectangle.Y, ClientRectangle.Width - 1, ClientRectangle.Height - 1)
+        borderP.Dispose()
 
     End Sub
 

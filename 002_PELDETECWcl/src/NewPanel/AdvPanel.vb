@@ -170,7 +170,7 @@ Public Class AdvPanel
 
     Private Sub PanelOnPaint(ByVal sender As Object, ByVal e As PaintEventArgs)
         Try
-            Dim panelBg As Rectangle = New Rectangle(0, 0, Me.Width, Me.Height)
+            Dim panelBg As Rectangle = New Rectangle(0, 0, Me.Width - Me.ShadowShift - 1, Me.Height - Me.ShadowShift - 1)
             ' The shadow is offset by ShadowShift + 1 on both axes and painted before the
             ' background, so the background covers all of it except the offset strip. A shift of 3
             ' places it at (4,4).
@@ -236,12 +236,14 @@ Public Class AdvPanel
 
         br = New LinearGradientBrush(rect, Me.StartColor, Me.EndColor, gm)
 
-        ' A rectangle starting at X = 0 is filled as a rectangle. Any other X is filled as an
-        ' ellipse, which covers the offset shadow unless ShadowShift is -1.
+        ' A rectangle starting at X = 0 is the background and takes the gradient. Any other X is
+        ' the offset shadow, filled with ShadowColor.
         If rect.X = 0 Then
             g.FillRectangle(br, rect)
         Else
-            g.FillEllipse(br, rect)
+            Using shadowBrush As New SolidBrush(Me.ShadowColor)
+                g.FillRectangle(shadowBrush, rect)
+            End Using
         End If
 
         ' The brush is created on every call, so it is disposed here once the fill is done.
