@@ -14,17 +14,8 @@ Public Class TVSelectionDialogTests
         Return AllControls(Dialog).OfType(Of TriStateTreeView).Single()
     End Function
 
-    Private Shared Function Nodes(Parent As TreeNodeCollection) As List(Of TreeNode)
-        Dim list As New List(Of TreeNode)
-        For Each child As TreeNode In Parent
-            list.Add(child)
-            list.AddRange(Nodes(child.Nodes))
-        Next
-        Return list
-    End Function
-
     Private Shared Function Node(Dialog As Form, Text As String) As TreeNode
-        Return Nodes(TreeOf(Dialog).Nodes).Single(Function(n) n.Text = Text)
+        Return Search.AllNodes(TreeOf(Dialog).Nodes).Single(Function(n) n.Text = Text)
     End Function
 
     ''' <summary>Clicks the check box in front of the node, as a user would.</summary>
@@ -37,7 +28,7 @@ Public Class TVSelectionDialogTests
 
     ''' <summary>0 unchecked, 1 checked, 2 mixed, for each node in the tree's order.</summary>
     Private Shared Function States(Dialog As Form) As String
-        Return String.Join("", Nodes(TreeOf(Dialog).Nodes).Select(Function(n) n.StateImageIndex))
+        Return String.Join("", Search.AllNodes(TreeOf(Dialog).Nodes).Select(Function(n) n.StateImageIndex))
     End Function
 
     Private Shared Sub Click(Dialog As Form, Name As String)
@@ -82,7 +73,7 @@ Public Class TVSelectionDialogTests
         Assert.Equal("0000000", States(all))
         AllControls(all).OfType(Of Button).Single(Function(b) b.Text = "Select All").PerformClick()
         AllControls(all).OfType(Of Button).Single(Function(b) b.Text = "Expand All").PerformClick()
-        Assert.True(Nodes(TreeOf(all).Nodes).All(Function(n) n.IsExpanded OrElse n.Nodes.Count = 0))
+        Assert.True(Search.AllNodes(TreeOf(all).Nodes).All(Function(n) n.IsExpanded OrElse n.Nodes.Count = 0))
         AllControls(all).OfType(Of Button).Single(Function(b) b.Text = "OK").PerformClick()
         Assert.Equal({"root", "A", "a1", "a2", "B", "b1", "C"}, all.SelectedNodeList)
     End Sub

@@ -211,8 +211,9 @@ Public Class TVSelectionDialog
     End Function
 
     Private Sub DeletePresetToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeletePresetToolStripButton.Click
-        If File.Exists(PresetFile(GetPreset())) Then commonTools.RecycleFileOrFolder(PresetFile(GetPreset()))
-        PresetToolStripComboBox.Items.Remove(GetPreset())
+        Dim PresetName As String = GetPreset()
+        If File.Exists(PresetFile(PresetName)) Then commonTools.RecycleFileOrFolder(PresetFile(PresetName))
+        PresetToolStripComboBox.Items.Remove(PresetName)
         PresetToolStripComboBox.Text = ""
     End Sub
 
