@@ -42,7 +42,7 @@ Partial Class ExpandableGroupbox
         Me.ExpandButton.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.ExpandButton.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.ExpandButton.ForeColor = System.Drawing.Color.White
-        Me.ExpandButton.Image = Global.App.Resources.ImageResources.down_arrow32
+        Me.ExpandButton.Image = Global.PELDETEC.Wcl.My.Resources.Resources.down_arrow32
         Me.ExpandButton.Location = New System.Drawing.Point(152, 0)
         Me.ExpandButton.Name = "ExpandButton"
         Me.ExpandButton.Size = New System.Drawing.Size(20, 16)

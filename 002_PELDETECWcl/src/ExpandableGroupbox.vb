@@ -114,11 +114,11 @@ Public Class ExpandableGroupbox
         If Me.mExpanded Then
             Me.Size = Me.mExpandedSize
             Me.pnlHeader.BackColor = Me.mCaptionColor
-            Me.ExpandButton.Image = Global.App.Resources.ImageResources.up_arrow32
+            Me.ExpandButton.Image = My.Resources.up_arrow32
         Else
             Me.Height = Me.pnlHeader.Bottom
             Me.pnlHeader.BackColor = Me.mBorderColor
-            Me.ExpandButton.Image = Global.App.Resources.ImageResources.down_arrow32
+            Me.ExpandButton.Image = My.Resources.down_arrow32
         End If
         Me.OnExpand()
     End Sub

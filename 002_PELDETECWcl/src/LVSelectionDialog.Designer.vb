@@ -99,7 +99,7 @@ Partial Class LVSelectionDialog
         '
         'RightButton
         '
-        Me.RightButton.BackgroundImage = Global.App.Resources.ImageResources.right_arrow32
+        Me.RightButton.BackgroundImage = Global.PELDETEC.Wcl.My.Resources.Resources.right_arrow32
         Me.RightButton.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.RightButton.Location = New System.Drawing.Point(233, 214)
         Me.RightButton.Name = "RightButton"
@@ -124,7 +124,7 @@ Partial Class LVSelectionDialog
         '
         'DeleteButton
         '
-        Me.DeleteButton.BackgroundImage = Global.App.Resources.ImageResources.delete16
+        Me.DeleteButton.BackgroundImage = Global.PELDETEC.Wcl.My.Resources.Resources.delete16
         Me.DeleteButton.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Center
         Me.DeleteButton.Location = New System.Drawing.Point(503, 284)
         Me.DeleteButton.Name = "DeleteButton"
@@ -155,7 +155,7 @@ Partial Class LVSelectionDialog
         'QuestionToolStripButton
         '
         Me.QuestionToolStripButton.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.QuestionToolStripButton.Image = Global.App.Resources.ImageResources.question16
+        Me.QuestionToolStripButton.Image = Global.PELDETEC.Wcl.My.Resources.Resources.question16
         Me.QuestionToolStripButton.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.QuestionToolStripButton.Name = "QuestionToolStripButton"
         Me.QuestionToolStripButton.Size = New System.Drawing.Size(23, 22)
@@ -170,7 +170,7 @@ Partial Class LVSelectionDialog
         'EditPresetNameToolStripButton
         '
         Me.EditPresetNameToolStripButton.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.EditPresetNameToolStripButton.Image = Global.App.Resources.ImageResources.edit16
+        Me.EditPresetNameToolStripButton.Image = Global.PELDETEC.Wcl.My.Resources.Resources.edit16
         Me.EditPresetNameToolStripButton.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.EditPresetNameToolStripButton.Name = "EditPresetNameToolStripButton"
         Me.EditPresetNameToolStripButton.Size = New System.Drawing.Size(23, 22)
@@ -179,7 +179,7 @@ Partial Class LVSelectionDialog
         'DeletePresetToolStripButton
         '
         Me.DeletePresetToolStripButton.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.DeletePresetToolStripButton.Image = Global.App.Resources.ImageResources.delete16
+        Me.DeletePresetToolStripButton.Image = Global.PELDETEC.Wcl.My.Resources.Resources.delete16
         Me.DeletePresetToolStripButton.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.DeletePresetToolStripButton.Name = "DeletePresetToolStripButton"
         Me.DeletePresetToolStripButton.Size = New System.Drawing.Size(23, 22)
@@ -213,7 +213,7 @@ Partial Class LVSelectionDialog
         'ImportPresetToolStripButton
         '
         Me.ImportPresetToolStripButton.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.ImportPresetToolStripButton.Image = Global.App.Resources.ImageResources.import16
+        Me.ImportPresetToolStripButton.Image = Global.PELDETEC.Wcl.My.Resources.Resources.import16
         Me.ImportPresetToolStripButton.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.ImportPresetToolStripButton.Name = "ImportPresetToolStripButton"
         Me.ImportPresetToolStripButton.Size = New System.Drawing.Size(23, 22)

@@ -63,7 +63,7 @@ Partial Class MonitorChartCartesian
         Me.MoreButton.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.MoreButton.Font = New System.Drawing.Font("Segoe MDL2 Assets", 12.0!, System.Drawing.FontStyle.Bold)
         Me.MoreButton.ForeColor = System.Drawing.Color.Transparent
-        Me.MoreButton.Image = Global.App.Resources.ImageResources.more_16
+        Me.MoreButton.Image = Global.PELDETEC.Wcl.My.Resources.Resources.more_16
         Me.MoreButton.Location = New System.Drawing.Point(370, 1)
         Me.MoreButton.Name = "MoreButton"
         Me.MoreButton.Padding = New System.Windows.Forms.Padding(2, 0, 2, 0)

@@ -13,11 +13,11 @@ Public Class Main
     Public ReadOnly SettingsFile As String = IO.Path.Combine(Application.UserAppDataPath, "LVSettings.xml")
     Public Settings As LVSettings
 
-    Friend WithEvents SettingsButton As New ToolStripButton("Settings", ResourceAssets.ProjectResources.settings) With {.Name = "Settings"}
+    Friend WithEvents SettingsButton As New ToolStripButton("Settings", My.Resources.settings) With {.Name = "Settings"}
 
     Public Sub New()
         Text = Application.ProductName
-        Icon = ResourceAssets.ProjectResources.bar_chart3
+        Icon = My.Resources.bar_chart3
         Size = New Size(640, 480)
         SettingsButton.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
         Dim strip As New ToolStrip

@@ -2,8 +2,8 @@ Option Strict On
 Option Explicit On
 
 Imports PELDETEC.Wcl
-Namespace Global.App.Startup
-    Partial Friend Class ApplicationHost
+Namespace My
+    Partial Friend Class MyApplication
         Inherits Global.Microsoft.VisualBasic.ApplicationServices.ApplicationBase
     End Class
 End Namespace
