@@ -19,117 +19,6 @@ Partial Public Class Dialog
     Private m_ix As Short
     Private m_Form2Close As Boolean
 
-    Public Property PictureBox As System.Windows.Forms.PictureBox
-        Get
-            Return _PictureBox
-        End Get
-        Set(ByVal value As System.Windows.Forms.PictureBox)
-            _PictureBox = value
-        End Set
-    End Property
-
-    Public Property Label1 As System.Windows.Forms.Label
-        Get
-            Return _Label1
-        End Get
-        Set(ByVal value As System.Windows.Forms.Label)
-            _Label1 = value
-        End Set
-    End Property
-
-    Public Property Label2 As System.Windows.Forms.Label
-        Get
-            Return _Label2
-        End Get
-        Set(ByVal value As System.Windows.Forms.Label)
-            _Label2 = value
-        End Set
-    End Property
-
-    Public Property Label3 As System.Windows.Forms.Label
-        Get
-            Return _Label3
-        End Get
-        Set(ByVal value As System.Windows.Forms.Label)
-            _Label3 = value
-        End Set
-    End Property
-
-    Public Property Cancel_Button As System.Windows.Forms.Button
-        Get
-            Return _Cancel_Button
-        End Get
-        Set(ByVal value As System.Windows.Forms.Button)
-            ' The backing fields are WithEvents, so assigning a new control here moves the Handles
-            ' hookups (such as Cancel_Button_Click) to the new control.
-            _Cancel_Button = value
-        End Set
-    End Property
-
-    Public Property OK_Button As System.Windows.Forms.Button
-        Get
-            Return _OK_Button
-        End Get
-        Set(ByVal value As System.Windows.Forms.Button)
-            _OK_Button = value
-        End Set
-    End Property
-
-    Public Property OptionalButton1 As System.Windows.Forms.Button
-        Get
-            Return _OptionalButton1
-        End Get
-        Set(ByVal value As System.Windows.Forms.Button)
-            _OptionalButton1 = value
-        End Set
-    End Property
-
-    Public Property OptionalButton2 As System.Windows.Forms.Button
-        Get
-            Return _OptionalButton2
-        End Get
-        Set(ByVal value As System.Windows.Forms.Button)
-            _OptionalButton2 = value
-        End Set
-    End Property
-
-    Public Property TextBox1 As System.Windows.Forms.TextBox
-        Get
-            Return _TextBox1
-        End Get
-        Set(ByVal value As System.Windows.Forms.TextBox)
-            _TextBox1 = value
-        End Set
-    End Property
-
-    Public Property TextBox2 As System.Windows.Forms.TextBox
-        Get
-            Return _TextBox2
-        End Get
-        Set(ByVal value As System.Windows.Forms.TextBox)
-            _TextBox2 = value
-        End Set
-    End Property
-
-    Public Property TextBox3 As System.Windows.Forms.TextBox
-        Get
-            Return _TextBox3
-        End Get
-        Set(ByVal value As System.Windows.Forms.TextBox)
-            _TextBox3 = value
-        End Set
-    End Property
-
-    Public Property ProgressBar As System.Windows.Forms.ProgressBar
-        Get
-            Return _ProgressBar
-        End Get
-        Set(ByVal value As System.Windows.Forms.ProgressBar)
-            _ProgressBar = value
-        End Set
-    End Property
-
-
     ''' <summary>
     ''' Shows a Dialog with an OK and Cancel Button (and optionally more) for user input and button interactions
     ''' </summary>
@@ -149,7 +38,7 @@ Partial Public Class Dialog
         Me.TextBox1.Focus()
     End Sub
 
-    Private Sub ProgressBar_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _ProgressBar.DoubleClick
+    Private Sub ProgressBar_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProgressBar.DoubleClick
         ' Double-clicking the progress bar acts like Cancel. It sets the close flag and raises
         ' CancelButton_clicked without going through the button's own Click.
         Me.Cancel_Button_Click(Me, Nothing)
@@ -161,17 +50,17 @@ Partial Public Class Dialog
     ''' With m_ix = 8 and TextBox2 = "abc" (3 chars), the flag stays False. With m_ix = 0, any
     ''' non-empty TextBox1 alone is enough.
     ''' </summary>
-    Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _OK_Button.Click
+    Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         'If the text boxes are empty or TextBox2 is shorter than the expected input length, close is constrained
         m_Form2Close = False
 
         'a) If Both TextBoxes are empty - close is constrained.
-        If String.Equals(_TextBox1.Text, "") And String.Equals(_TextBox2.Text, "") Then
+        If String.Equals(TextBox1.Text, "") And String.Equals(TextBox2.Text, "") Then
             m_Form2Close = False
         Else
             'a) If Text2 smaller than m_ix - close is canceled
             'not doing TextBox1 as it is only used for the OldPassword.
-            If _TextBox2.Text.Length < m_ix Then
+            If TextBox2.Text.Length < m_ix Then
             Else
                 m_Form2Close = True
 
@@ -185,20 +74,20 @@ Partial Public Class Dialog
         End If
     End Sub
 
-    Private Sub Cancel_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _Cancel_Button.Click
+    Private Sub Cancel_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cancel_Button.Click
         'closes without check
         m_Form2Close = True
 
         RaiseEvent CancelButton_clicked()
     End Sub
 
-    Private Sub OptionalButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _OptionalButton1.Click
+    Private Sub OptionalButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OptionalButton1.Click
 
         RaiseEvent OptionalButton1_clicked() 'raise the OptionalButton1_clicked event which may be caught anywhere
 
     End Sub
 
-    Private Sub OptionalButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _OptionalButton2.Click
+    Private Sub OptionalButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OptionalButton2.Click
 
         RaiseEvent OptionalButton2_clicked() 'raise the OptionalButton2_clicked event which may be caught anywhere
 
