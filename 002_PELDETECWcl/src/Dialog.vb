@@ -16,8 +16,8 @@ Partial Public Class Dialog
     ''' Minimum length required in TextBox2 before OK may set the close flag. The constructor's
     ''' default of Nothing becomes 0 for a Short, which means no minimum.
     ''' </summary>
-    Private m_ix As Short
-    Private m_Form2Close As Boolean
+    Private m_ExpectedInputLength As Short
+    Private m_DialogClose As Boolean
 
     ''' <summary>
     ''' Shows a Dialog with an OK and Cancel Button (and optionally more) for user input and button interactions
@@ -29,10 +29,10 @@ Partial Public Class Dialog
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
-        m_ix = ExpectedInputLength
+        m_ExpectedInputLength = ExpectedInputLength
     End Sub
 
-    Private Sub Form2_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+    Private Sub Dialog_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         ' Focus is set on Shown rather than Load, because a control cannot take focus until the
         ' form is visible.
         Me.TextBox1.Focus()
@@ -47,28 +47,28 @@ Partial Public Class Dialog
     ''' <summary>
     ''' OK sets the close flag, and closes the dialog, only if at least one box has text and
     ''' TextBox2 meets the minimum.
-    ''' With m_ix = 8 and TextBox2 = "abc" (3 chars), the flag stays False. With m_ix = 0, any
-    ''' non-empty TextBox1 alone is enough.
+    ''' With m_ExpectedInputLength = 8 and TextBox2 = "abc" (3 chars), the flag stays False. With
+    ''' m_ExpectedInputLength = 0, any non-empty TextBox1 alone is enough.
     ''' </summary>
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         'If the text boxes are empty or TextBox2 is shorter than the expected input length, close is constrained
-        m_Form2Close = False
+        m_DialogClose = False
 
         'a) If Both TextBoxes are empty - close is constrained.
         If String.Equals(TextBox1.Text, "") And String.Equals(TextBox2.Text, "") Then
-            m_Form2Close = False
+            m_DialogClose = False
         Else
-            'a) If Text2 smaller than m_ix - close is canceled
+            'a) If Text2 smaller than m_ExpectedInputLength - close is canceled
             'not doing TextBox1 as it is only used for the OldPassword.
-            If TextBox2.Text.Length < m_ix Then
+            If TextBox2.Text.Length < m_ExpectedInputLength Then
             Else
-                m_Form2Close = True
+                m_DialogClose = True
 
             End If
         End If
 
         ' The dialog closes with OK only when the checks above set the close flag.
-        If m_Form2Close Then
+        If m_DialogClose Then
             Me.DialogResult = System.Windows.Forms.DialogResult.OK
             Me.Close()
         End If
@@ -76,7 +76,7 @@ Partial Public Class Dialog
 
     Private Sub Cancel_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cancel_Button.Click
         'closes without check
-        m_Form2Close = True
+        m_DialogClose = True
 
         RaiseEvent CancelButton_clicked()
     End Sub
@@ -130,7 +130,7 @@ Partial Public Class Dialog
                       ' This runs whether the download succeeded, failed or was cancelled. e.Error
                       ' and e.Cancelled tell these cases apart: FileDownloadDone is raised only
                       ' for a file that arrived.
-                      m_Form2Close = True
+                      m_DialogClose = True
                       Me.Cancel_Button.Text = "Close"
                       If e.Error Is Nothing AndAlso Not e.Cancelled Then RaiseEvent FileDownloadDone()
                   End Sub)

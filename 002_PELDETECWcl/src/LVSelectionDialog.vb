@@ -398,7 +398,7 @@ Public Class LVSelectionDialog
 
     End Sub
 
-    Private Sub PageToolStripButton_Click(sender As System.Object, e As System.EventArgs) Handles ImportPresetToolStripButton.Click
+    Private Sub ImportPresetToolStripButton_Click(sender As System.Object, e As System.EventArgs) Handles ImportPresetToolStripButton.Click
 
         Dim ImportFilter As String
         ImportFilter = "Filter Dialog Preset Files (" & ExportPresetFileExt & ")|" & "*" & ExportPresetFileExt & "|All files |*.*"

@@ -54,7 +54,7 @@ Public Class MonitorChartCartesian
             ValueLabel.Text = value
         End Set
     End Property
-    Private Sub UserControl_MouseDown(sender As Object, e As EventArgs) Handles MoreButton.Click
+    Private Sub MoreButton_Click(sender As Object, e As EventArgs) Handles MoreButton.Click
 
     End Sub
     Public Sub New()

@@ -126,7 +126,7 @@ Public Class MonitorChartSolidGauge
             End If
         End Set
     End Property
-    Private Sub UserControl_MouseDown(sender As Object, e As EventArgs) Handles MoreButton.Click
+    Private Sub MoreButton_Click(sender As Object, e As EventArgs) Handles MoreButton.Click
 
     End Sub
     Public Sub New()
@@ -135,7 +135,7 @@ Public Class MonitorChartSolidGauge
         InitializeComponent()
         ' Ajoutez une initialisation quelconque après l'appel InitializeComponent().
         BackColor = Color.Transparent
-        ' The title label take drops, which DragDropDone hands on.
+        ' The title label takes drops, which DragDropDone hands on.
         TitleLabel.AllowDrop = True
         ' This is the same faint grey as the hover colour (alpha 25 of 255), given as a WPF brush.
         ' A later ToColor replaces it.

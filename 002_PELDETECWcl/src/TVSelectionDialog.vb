@@ -4,7 +4,7 @@ Imports System.IO
 
 Public Class TVSelectionDialog
 
-    Dim _PresetAvilable As Boolean
+    Dim _PresetAvailable As Boolean
     Dim _PresetPath, _PresetExtension As String
     Dim _CurrentNodeName As String
     Dim _DragThreshold As UInteger
@@ -69,7 +69,7 @@ Public Class TVSelectionDialog
         FilterSourceTreeView.ExpandAll()
     End Sub
 
-    Private Sub SearchsplitButton_ButtonClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles SearchToolStripButton.Click
+    Private Sub SearchToolStripButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SearchToolStripButton.Click
         Call SearchTV()
     End Sub
 
@@ -117,7 +117,7 @@ Public Class TVSelectionDialog
         Dim PathValid As Boolean = False
         Dim ExtensionValid As Boolean = False
         ' Reset first, so a failed check or an exception leaves the preset controls hidden.
-        _PresetAvilable = False
+        _PresetAvailable = False
         Try
             If Directory.Exists(PreSetPath_) Then
                 PathValid = True
@@ -128,16 +128,16 @@ Public Class TVSelectionDialog
                 ExtensionValid = True
             End If
 
-            _PresetAvilable = ExtensionValid And PathValid
+            _PresetAvailable = ExtensionValid And PathValid
 
             ' only if we have a valid search path and extension  '
-            If _PresetAvilable Then
+            If _PresetAvailable Then
                 _PresetPath = PreSetPath_
                 _PresetExtension = PreSetExtension_
             End If
 
-            PresetToolStripComboBox.Visible = _PresetAvilable
-            SavePresetToolStripButton.Visible = _PresetAvilable
+            PresetToolStripComboBox.Visible = _PresetAvailable
+            SavePresetToolStripButton.Visible = _PresetAvailable
         Catch
         End Try
 
@@ -229,7 +229,7 @@ Public Class TVSelectionDialog
 
 #Region " Treeview node and QuickSearch functionality"
 
-    Private Sub fromPresetToolStripComboBox_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles PresetToolStripComboBox.SelectedIndexChanged
+    Private Sub PresetToolStripComboBox_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles PresetToolStripComboBox.SelectedIndexChanged
         Dim PresetList As System.Collections.Generic.List(Of String) = XML.ReadXML(PresetFile(GetPreset()), GetType(System.Collections.Generic.List(Of String)))
         If PresetList IsNot Nothing Then Call TreeViewCheck_Update(PresetList)
     End Sub

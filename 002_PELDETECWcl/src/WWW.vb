@@ -4,7 +4,7 @@
 
 Public Module WWW
 #Region "Internet connection state"
-    Private Declare Function InternetGetConnectedState Lib "wininet.dll" (ByRef p0 As Integer, ByVal p1 As Integer) As Boolean
+    Private Declare Function InternetGetConnectedState Lib "wininet.dll" (ByRef Flags As Integer, ByVal Reserved As Integer) As Boolean
     Public Function WWW_Connected() As Boolean
         Dim flags As Integer
         Return InternetGetConnectedState(flags, 0)
