@@ -101,7 +101,7 @@ Partial Public Class Dialog
         AddHandler libraryClient.DownloadProgressChanged, AddressOf m_WCLibraryClient_DownloadProgressChanged
         AddHandler libraryClient.DownloadFileCompleted, AddressOf m_WCLibraryClient_DownloadFileCompleted
         'download path = My Documents
-        Dim downloadPath As String = String.Concat(GetFolderPath(SpecialFolder.MyDocuments))
+        Dim downloadPath As String = GetFolderPath(SpecialFolder.MyDocuments)
 
         ' New Uri throws UriFormatException for a malformed or relative URL, before any download
         ' starts. The file is written directly into the Documents folder under FileName.

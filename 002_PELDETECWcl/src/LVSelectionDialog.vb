@@ -98,11 +98,9 @@ Public Class LVSelectionDialog
                 Dim _LVI As New System.Windows.Forms.ListViewItem _
                     (New String() {_sell}, _
                         -1, _
-                        CType(SourceListView.Items(_textlist.IndexOf(_sell)).ForeColor, System.Drawing.Color), Nothing, Nothing)
+                        SourceListView.Items(_textlist.IndexOf(_sell)).ForeColor, Nothing, Nothing)
 
-                Dim _tooltext As String = SourceListView.Items(_textlist.IndexOf(_sell)).ToolTipText
-
-                _LVI.ToolTipText = _tooltext
+                _LVI.ToolTipText = SourceListView.Items(_textlist.IndexOf(_sell)).ToolTipText
 
                 SelectionListView.Items.AddRange(New System.Windows.Forms.ListViewItem() {_LVI})
             End If
